@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Process-wide shared fields; each stays Nothing until some form assigns it.
 ''' </summary>
-Module promenne
+Public Module promenne
 
     Public pubHeslo As String
     Public pubHesloOK As String

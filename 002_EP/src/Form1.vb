@@ -62,7 +62,7 @@ Public Class Form1
             Dim A As Integer
 
             pubHesloOK = "NE"
-            frmHeslo.ShowDialog()
+            Call New frmHeslo().ShowDialog()
             If pubHesloOK = "NE" Then
                 SaveSetting("Microsoft", "EP", "VYSLEDEK", "NEPROVEDENO")
                 SaveSetting("Microsoft", "EP", "HOTOVO", "ANO")
@@ -122,7 +122,7 @@ Public Class Form1
             SHA1 = SH1CalcFile(SOUBOR)
 
             pubHesloOK = "NE"
-            frmHeslo2.ShowDialog()
+            Call New frmHeslo2().ShowDialog()
             If pubHesloOK = "NE" Then
                 SaveSetting("Microsoft", "EP", "VYSLEDEK", "NEPROVEDENO")
                 SaveSetting("Microsoft", "EP", "HOTOVO", "ANO")
@@ -229,7 +229,7 @@ Public Class Form1
 
 
             pubHesloOK = "NE"
-            frmHeslo2.ShowDialog()
+            Call New frmHeslo2().ShowDialog()
             If pubHesloOK = "NE" Then
                 SaveSetting("Microsoft", "EP", "VYSLEDEK", "NEPROVEDENO")
                 SaveSetting("Microsoft", "EP", "HOTOVO", "ANO")
