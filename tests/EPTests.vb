@@ -1,8 +1,5 @@
 ' E1 to E5 and their error paths: EP.exe runs as its caller starts it, the settings written,
 ' its password dialog answered with xdotool as a user would, VYSLEDEK and HOTOVO read back.
-Imports System.IO
-Imports System.Security.Cryptography
-Imports System.Text
 
 Public Class EPTests
     Private Const Signature As String = "c1_69_37_92_3a_ea_1f_a0_47_79_a4_71_de_20_f3_6f_78_19_c5_bc" ' Jan, heslo1
