@@ -10,6 +10,7 @@ Public Class EPTests
         Dim result = RunEP("VytvorPodpis", {"JMENOOSOBY", "Jan"},
                            Sub(ep) Answer("^HESLO", "type heslo1", "key Tab", "type heslo1", "key Tab space"))
         Assert.Equal(PersonSignature("Jan", "heslo1"), result)
+        Assert.Equal({"c:\Temp"}, written) ' the password is hashed in memory and written to no file
     End Sub
 
     <Fact>
@@ -42,6 +43,7 @@ Public Class EPTests
         Dim signed = RunEP("PODEPSAT", {"SOUBOR", file, "JMENOOSOBY", "Jan", "PODPISOSOBY", Signature},
                            Sub(ep) Answer("^HESLO", "type heslo1", "key Tab space"))
         Assert.Matches("^\d{40}\r\n\d{40}\r\n\d{40}$", signed)
+        Assert.Equal({"c:\Temp"}, written)
 
         Assert.Equal("OK", RunEP("OVERIT", {"SOUBOR", file, "PODPISSOUBORU", signed, "PODPISOSOBY", Signature}))
         Assert.Equal("NE", RunEP("OVERIT", {"SOUBOR", file, "PODPISSOUBORU", signed, "PODPISOSOBY", Signature.Substring(3)}))
@@ -54,6 +56,7 @@ Public Class EPTests
         Dim signed = RunEP("PODEPSATtext", {"TEXT", "Schváleno", "JMENOOSOBY", "Jan", "PODPISOSOBY", Signature},
                            Sub(ep) Answer("^HESLO", "type heslo1", "key Tab space"))
         Assert.Matches("^\d{40}\r\n\d{40}\r\n\d{40}$", signed)
+        Assert.Equal({"c:\Temp", "c:\Temp\AVG4.txt"}, written) ' the text's scratch file alone
 
         Assert.Equal("OK", RunEP("OVERITtext", {"TEXT", "Schváleno", "PODPISSOUBORU", signed, "PODPISOSOBY", Signature}))
         Assert.Equal("NE", RunEP("OVERITtext", {"TEXT", "Zamítnuto", "PODPISSOUBORU", signed, "PODPISOSOBY", Signature}))
@@ -76,6 +79,8 @@ Public Class EPTests
         End Using
     End Function
 
+    Private ReadOnly written As New List(Of String) ' what EP.exe created in its working folder
+
     ' Writes FUNKCE and its inputs (name, value, ...), starts EP.exe, answers its windows and returns VYSLEDEK.
     Private Function RunEP(funkce As String, inputs As String(), Optional answer As Action(Of Process) = Nothing) As String
         SaveSetting("Microsoft", "EP", "FUNKCE", funkce)
@@ -83,7 +88,8 @@ Public Class EPTests
             SaveSetting("Microsoft", "EP", inputs(i), inputs(i + 1))
         Next
         Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EP.exe") & """") With {.UseShellExecute = False, .WorkingDirectory = work}
-        Using ep = Process.Start(start)
+        Using watcher As New FileSystemWatcher(work) With {.EnableRaisingEvents = True}, ep = Process.Start(start)
+            AddHandler watcher.Created, Sub(sender, e) written.Add(e.Name)
             Try
                 If answer IsNot Nothing Then answer(ep)
                 Assert.True(ep.WaitForExit(60000), "EP.exe did not end")

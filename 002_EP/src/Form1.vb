@@ -71,13 +71,7 @@ Public Class Form1
             End If
 
 
-            Dim objWriter As New System.IO.StreamWriter("c:\Temp\AVG.txt")
-            objWriter.WriteLine(JMENOOSOBY)
-            objWriter.WriteLine(pubHeslo)
-            objWriter.WriteLine("BflmPsvz40+")
-            objWriter.Close()
-
-            TMP = SH1CalcFile("c:\Temp\AVG.txt")
+            TMP = SH1CalcText(JMENOOSOBY & Environment.NewLine & pubHeslo & Environment.NewLine & "BflmPsvz40+" & Environment.NewLine)
 
             Pozice = 1
             RETEZEC = ""
@@ -91,7 +85,6 @@ Public Class Form1
 
             SaveSetting("Microsoft", "EP", "VYSLEDEK", RETEZEC)
             SaveSetting("Microsoft", "EP", "HOTOVO", "ANO")
-            Kill("c:\Temp\AVG.txt")
 
             Clipboard.Clear()
             Clipboard.SetText(RETEZEC)
@@ -131,15 +124,7 @@ Public Class Form1
             End If
 
 
-            Dim objWriter As New System.IO.StreamWriter("c:\Temp\AVG.txt")
-            objWriter.WriteLine(JMENOOSOBY)
-            objWriter.WriteLine(pubHeslo)
-            objWriter.WriteLine("BflmPsvz40+")
-            objWriter.Close()
-
-
-            PODEPSOBY1 = SH1CalcFile("c:\Temp\AVG.txt")
-            Kill("c:\Temp\AVG.txt")
+            PODEPSOBY1 = SH1CalcText(JMENOOSOBY & Environment.NewLine & pubHeslo & Environment.NewLine & "BflmPsvz40+" & Environment.NewLine)
 
 
             PODEPSOBY2 = Replace(PODPISOSOBY, "_", "")
@@ -237,15 +222,7 @@ Public Class Form1
                 End
             End If
 
-            objWriter = New System.IO.StreamWriter("c:\Temp\AVG5.txt")
-            objWriter.WriteLine(JMENOOSOBY)
-            objWriter.WriteLine(pubHeslo)
-            objWriter.WriteLine("BflmPsvz40+")
-            objWriter.Close()
-
-
-            PODEPSOBY1 = SH1CalcFile("c:\Temp\AVG5.txt")
-            Kill("c:\Temp\AVG5.txt")
+            PODEPSOBY1 = SH1CalcText(JMENOOSOBY & Environment.NewLine & pubHeslo & Environment.NewLine & "BflmPsvz40+" & Environment.NewLine)
 
 
             PODEPSOBY2 = Replace(PODPISOSOBY, "_", "")
@@ -559,6 +536,14 @@ Public Class Form1
                 Dim sha1HashData As Byte() = SH1Manager.ComputeHash(filestream)
                 Return ByteArrayToString(sha1HashData)
             End Using
+        End Using
+
+    End Function
+
+    Function SH1CalcText(ByVal text As String) As String
+
+        Using SH1Manager As New SHA1CryptoServiceProvider()
+            Return ByteArrayToString(SH1Manager.ComputeHash(Encoding.UTF8.GetBytes(text)))
         End Using
 
     End Function
