@@ -71,7 +71,7 @@ Public Class Form1
             End If
 
 
-            TMP = SH1CalcText(JMENOOSOBY & Environment.NewLine & pubHeslo & Environment.NewLine & "BflmPsvz40+" & Environment.NewLine)
+            TMP = SHA1CalcText(JMENOOSOBY & Environment.NewLine & pubHeslo & Environment.NewLine & "BflmPsvz40+" & Environment.NewLine)
 
             Pozice = 1
             RETEZEC = ""
@@ -112,7 +112,7 @@ Public Class Form1
             Dim TMP(4) As String
             Dim PODEPSOBY2 As String
 
-            SHA1 = SH1CalcFile(SOUBOR)
+            SHA1 = SHA1CalcFile(SOUBOR)
 
             pubHesloOK = "NE"
             Call New frmHeslo2().ShowDialog()
@@ -124,7 +124,7 @@ Public Class Form1
             End If
 
 
-            PODEPSOBY1 = SH1CalcText(JMENOOSOBY & Environment.NewLine & pubHeslo & Environment.NewLine & "BflmPsvz40+" & Environment.NewLine)
+            PODEPSOBY1 = SHA1CalcText(JMENOOSOBY & Environment.NewLine & pubHeslo & Environment.NewLine & "BflmPsvz40+" & Environment.NewLine)
 
 
             PODEPSOBY2 = Replace(PODPISOSOBY, "_", "")
@@ -209,7 +209,7 @@ Public Class Form1
             objWriter.Write(TEXTTEXT)
             objWriter.Close()
 
-            SHA1 = SH1CalcFile("c:\Temp\AVG4.txt")
+            SHA1 = SHA1CalcFile("c:\Temp\AVG4.txt")
             Kill("c:\Temp\AVG4.txt")
 
 
@@ -222,7 +222,7 @@ Public Class Form1
                 End
             End If
 
-            PODEPSOBY1 = SH1CalcText(JMENOOSOBY & Environment.NewLine & pubHeslo & Environment.NewLine & "BflmPsvz40+" & Environment.NewLine)
+            PODEPSOBY1 = SHA1CalcText(JMENOOSOBY & Environment.NewLine & pubHeslo & Environment.NewLine & "BflmPsvz40+" & Environment.NewLine)
 
 
             PODEPSOBY2 = Replace(PODPISOSOBY, "_", "")
@@ -328,7 +328,7 @@ Public Class Form1
                 End
             End If
 
-            SHA1 = SH1CalcFile(SOUBOR)
+            SHA1 = SHA1CalcFile(SOUBOR)
 
             VYMAZANO = ""
             For i = 1 To Len(PODPISOSUBORU)
@@ -430,7 +430,7 @@ Public Class Form1
             objWriter.Write(TEXTTEXT)
             objWriter.Close()
 
-            SHA1 = SH1CalcFile("c:\Temp\AVG6.txt")
+            SHA1 = SHA1CalcFile("c:\Temp\AVG6.txt")
             Kill("c:\Temp\AVG6.txt")
 
             VYMAZANO = ""
@@ -529,21 +529,21 @@ Public Class Form1
     End Function
 
 
-    Function SH1CalcFile(ByVal filepath As String) As String
+    Function SHA1CalcFile(ByVal filepath As String) As String
 
         Using filestream As New FileStream(filepath, FileMode.Open, FileAccess.Read)
-            Using SH1Manager As New SHA1CryptoServiceProvider()
-                Dim sha1HashData As Byte() = SH1Manager.ComputeHash(filestream)
+            Using SHA1Manager As New SHA1CryptoServiceProvider()
+                Dim sha1HashData As Byte() = SHA1Manager.ComputeHash(filestream)
                 Return ByteArrayToString(sha1HashData)
             End Using
         End Using
 
     End Function
 
-    Function SH1CalcText(ByVal text As String) As String
+    Function SHA1CalcText(ByVal text As String) As String
 
-        Using SH1Manager As New SHA1CryptoServiceProvider()
-            Return ByteArrayToString(SH1Manager.ComputeHash(Encoding.UTF8.GetBytes(text)))
+        Using SHA1Manager As New SHA1CryptoServiceProvider()
+            Return ByteArrayToString(SHA1Manager.ComputeHash(Encoding.UTF8.GetBytes(text)))
         End Using
 
     End Function
