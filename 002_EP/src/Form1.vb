@@ -105,7 +105,7 @@ Public Class Form1
 
             Dim [CHAR] As String
             Dim POZICE As Integer
-            Dim PODEPSANNYTEXT As String
+            Dim PODEPSANYTEXT As String
             Dim PODEPSOBY1 As String
             Dim SHA1 As String
             Dim VYSLEDEK As String
@@ -145,12 +145,12 @@ Public Class Form1
                 End
             End If
 
-            PODEPSANNYTEXT = ""
+            PODEPSANYTEXT = ""
             POZICE = 1
 
             For i = 1 To 40
                 [CHAR] = 896 - Asc(Mid(SHA1, POZICE, 1)) - 2 * (Asc(Mid(PODEPSOBY1, POZICE, 1)) + 6)
-                PODEPSANNYTEXT = PODEPSANNYTEXT & StrReverse([CHAR])
+                PODEPSANYTEXT = PODEPSANYTEXT & StrReverse([CHAR])
                 POZICE = POZICE + 1
             Next
 
@@ -159,7 +159,7 @@ Public Class Form1
             POZICE = 1
 
             For i = 1 To 120
-                VYSLEDEK = VYSLEDEK & fVYMEN(Mid(PODEPSANNYTEXT, POZICE, 1))
+                VYSLEDEK = VYSLEDEK & fVYMEN(Mid(PODEPSANYTEXT, POZICE, 1))
                 POZICE = POZICE + 1
             Next
 
@@ -198,7 +198,7 @@ Public Class Form1
 
             Dim [CHAR] As String
             Dim POZICE As Integer
-            Dim PODEPSANNYTEXT As String
+            Dim PODEPSANYTEXT As String
             Dim PODEPSOBY1 As String
             Dim SHA1 As String
             Dim VYSLEDEK As String
@@ -243,12 +243,12 @@ Public Class Form1
                 End
             End If
 
-            PODEPSANNYTEXT = ""
+            PODEPSANYTEXT = ""
             POZICE = 1
 
             For i = 1 To 40
                 [CHAR] = 896 - Asc(Mid(SHA1, POZICE, 1)) - 2 * (Asc(Mid(PODEPSOBY1, POZICE, 1)) + 6)
-                PODEPSANNYTEXT = PODEPSANNYTEXT & StrReverse([CHAR])
+                PODEPSANYTEXT = PODEPSANYTEXT & StrReverse([CHAR])
                 POZICE = POZICE + 1
             Next
 
@@ -257,7 +257,7 @@ Public Class Form1
             POZICE = 1
 
             For i = 1 To 120
-                VYSLEDEK = VYSLEDEK & fVYMEN(Mid(PODEPSANNYTEXT, POZICE, 1))
+                VYSLEDEK = VYSLEDEK & fVYMEN(Mid(PODEPSANYTEXT, POZICE, 1))
                 POZICE = POZICE + 1
             Next
 
@@ -306,7 +306,7 @@ Public Class Form1
 
     End Function
 
-    Private Sub fOverit(ByVal SOUBOR As String, ByVal PODPISOSUBORU As String, ByVal PODPISOSOBY As String)
+    Private Sub fOverit(ByVal SOUBOR As String, ByVal PODPISSOUBORU As String, ByVal PODPISOSOBY As String)
 
         Try
 
@@ -331,17 +331,17 @@ Public Class Form1
             SHA1 = SHA1CalcFile(SOUBOR)
 
             VYMAZANO = ""
-            For i = 1 To Len(PODPISOSUBORU)
-                If IsNumeric(Mid(PODPISOSUBORU, i, 1)) Then
-                    VYMAZANO = VYMAZANO & Mid(PODPISOSUBORU, i, 1)
+            For i = 1 To Len(PODPISSOUBORU)
+                If IsNumeric(Mid(PODPISSOUBORU, i, 1)) Then
+                    VYMAZANO = VYMAZANO & Mid(PODPISSOUBORU, i, 1)
                 End If
             Next i
 
-            PODPISOSUBORU = VYMAZANO
+            PODPISSOUBORU = VYMAZANO
 
-            PODPISOSUBORU = StrReverse(PODPISOSUBORU)
+            PODPISSOUBORU = StrReverse(PODPISSOUBORU)
 
-            If Len(PODPISOSUBORU) <> 120 Then
+            If Len(PODPISSOUBORU) <> 120 Then
                 SaveSetting("Microsoft", "EP", "VYSLEDEK", "NE")
                 SaveSetting("Microsoft", "EP", "HOTOVO", "ANO")
                 Clipboard.Clear()
@@ -353,7 +353,7 @@ Public Class Form1
             PODEPSANYTEXT = ""
 
             For i = 1 To 120
-                PODEPSANYTEXT = PODEPSANYTEXT & fODVYMEN(Mid(PODPISOSUBORU, i, 1))
+                PODEPSANYTEXT = PODEPSANYTEXT & fODVYMEN(Mid(PODPISSOUBORU, i, 1))
             Next
 
             POZICE2 = 0
@@ -403,7 +403,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub fOveritText(ByVal TEXTTEXT As String, ByVal PODPISOSUBORU As String, ByVal PODPISOSOBY As String)
+    Private Sub fOveritText(ByVal TEXTTEXT As String, ByVal PODPISSOUBORU As String, ByVal PODPISOSOBY As String)
 
         Try
 
@@ -434,17 +434,17 @@ Public Class Form1
             Kill("c:\Temp\AVG6.txt")
 
             VYMAZANO = ""
-            For i = 1 To Len(PODPISOSUBORU)
-                If IsNumeric(Mid(PODPISOSUBORU, i, 1)) Then
-                    VYMAZANO = VYMAZANO & Mid(PODPISOSUBORU, i, 1)
+            For i = 1 To Len(PODPISSOUBORU)
+                If IsNumeric(Mid(PODPISSOUBORU, i, 1)) Then
+                    VYMAZANO = VYMAZANO & Mid(PODPISSOUBORU, i, 1)
                 End If
             Next i
 
-            PODPISOSUBORU = VYMAZANO
+            PODPISSOUBORU = VYMAZANO
 
-            PODPISOSUBORU = StrReverse(PODPISOSUBORU)
+            PODPISSOUBORU = StrReverse(PODPISSOUBORU)
 
-            If Len(PODPISOSUBORU) <> 120 Then
+            If Len(PODPISSOUBORU) <> 120 Then
                 SaveSetting("Microsoft", "EP", "VYSLEDEK", "NE")
                 SaveSetting("Microsoft", "EP", "HOTOVO", "ANO")
                 Clipboard.Clear()
@@ -456,7 +456,7 @@ Public Class Form1
             PODEPSANYTEXT = ""
 
             For i = 1 To 120
-                PODEPSANYTEXT = PODEPSANYTEXT & fODVYMEN(Mid(PODPISOSUBORU, i, 1))
+                PODEPSANYTEXT = PODEPSANYTEXT & fODVYMEN(Mid(PODPISSOUBORU, i, 1))
             Next
 
             POZICE2 = 0
