@@ -311,7 +311,7 @@ Public Class Form1
         Try
 
             Dim POZICE As Integer
-            Dim POZICE2 As Integer
+            Dim POCETSHOD As Integer
             Dim [CHAR] As String
             Dim PODEPSANYTEXT As String
             Dim PODEPSANYTEXT2 As String
@@ -356,7 +356,7 @@ Public Class Form1
                 PODEPSANYTEXT = PODEPSANYTEXT & fODVYMEN(Mid(PODPISSOUBORU, i, 1))
             Next
 
-            POZICE2 = 0
+            POCETSHOD = 0
             PODEPSANYTEXT2 = ""
             POZICE = 1
 
@@ -367,7 +367,7 @@ Public Class Form1
                     [CHAR] = StrReverse(Mid(PODEPSANYTEXT, POZICE, 3))
 
                     If 896 - Asc(Mid(SHA1, i, 1)) - 2 * (Asc(Mid(PODPISOSOBY, i, 1)) + 6) = CInt([CHAR]) Then
-                        POZICE2 = POZICE2 + 1
+                        POCETSHOD = POCETSHOD + 1
                     End If
 
                     PODEPSANYTEXT2 = PODEPSANYTEXT2 & Chr(896 - CInt([CHAR]) - 2 * (Asc(Mid(PODPISOSOBY, i, 1)) + 6))
@@ -378,7 +378,7 @@ Public Class Form1
             End Try
             Clipboard.Clear()
 
-            If POZICE2 = 40 Then
+            If POCETSHOD = 40 Then
                 SaveSetting("Microsoft", "EP", "VYSLEDEK", "OK")
                 Clipboard.SetText("OK")
             Else
@@ -408,7 +408,7 @@ Public Class Form1
         Try
 
             Dim POZICE As Integer
-            Dim POZICE2 As Integer
+            Dim POCETSHOD As Integer
             Dim [CHAR] As String
             Dim PODEPSANYTEXT As String
             Dim PODEPSANYTEXT2 As String
@@ -459,7 +459,7 @@ Public Class Form1
                 PODEPSANYTEXT = PODEPSANYTEXT & fODVYMEN(Mid(PODPISSOUBORU, i, 1))
             Next
 
-            POZICE2 = 0
+            POCETSHOD = 0
             PODEPSANYTEXT2 = ""
             POZICE = 1
 
@@ -471,7 +471,7 @@ Public Class Form1
 
 
                     If 896 - Asc(Mid(SHA1, i, 1)) - 2 * (Asc(Mid(PODPISOSOBY, i, 1)) + 6) = CInt([CHAR]) Then
-                        POZICE2 = POZICE2 + 1
+                        POCETSHOD = POCETSHOD + 1
                     End If
 
                     PODEPSANYTEXT2 = PODEPSANYTEXT2 & Chr(896 - CInt([CHAR]) - 2 * (Asc(Mid(PODPISOSOBY, i, 1)) + 6))
@@ -484,7 +484,7 @@ Public Class Form1
             End Try
             Clipboard.Clear()
 
-            If POZICE2 = 40 Then
+            If POCETSHOD = 40 Then
                 SaveSetting("Microsoft", "EP", "VYSLEDEK", "OK")
                 Clipboard.SetText("OK")
             Else
