@@ -15,7 +15,6 @@ Public Class Form1
         Dim TEXT As String
 
         MkDir("c:\Temp")
-        Dim VSTUP As String = ""
 
         SaveSetting("Microsoft", "EP", "HOTOVO", "NE")
         SaveSetting("Microsoft", "EP", "VYSLEDEK", "")
@@ -109,7 +108,6 @@ Public Class Form1
             Dim PODEPSOBY1 As String
             Dim SHA1 As String
             Dim VYSLEDEK As String
-            Dim TMP(4) As String
             Dim PODEPSOBY2 As String
 
             SHA1 = SHA1CalcFile(SOUBOR)
@@ -165,13 +163,7 @@ Public Class Form1
 
             VYSLEDEK = StrReverse(VYSLEDEK)
 
-            TMP(0) = Mid(VYSLEDEK, 1, 40)
-            TMP(1) = Chr(13) & Chr(10)
-            TMP(2) = Mid(VYSLEDEK, 41, 40)
-            TMP(3) = Chr(13) & Chr(10)
-            TMP(4) = Mid(VYSLEDEK, 81, 40)
-
-            VYSLEDEK = TMP(0) & TMP(1) & TMP(2) & TMP(3) & TMP(4)
+            VYSLEDEK = Mid(VYSLEDEK, 1, 40) & vbCrLf & Mid(VYSLEDEK, 41, 40) & vbCrLf & Mid(VYSLEDEK, 81, 40)
 
 
             SaveSetting("Microsoft", "EP", "VYSLEDEK", VYSLEDEK)
@@ -202,7 +194,6 @@ Public Class Form1
             Dim PODEPSOBY1 As String
             Dim SHA1 As String
             Dim VYSLEDEK As String
-            Dim TMP(4) As String
             Dim PODEPSOBY2 As String
 
             Dim objWriter As New System.IO.StreamWriter("c:\Temp\AVG4.txt")
@@ -263,13 +254,7 @@ Public Class Form1
 
             VYSLEDEK = StrReverse(VYSLEDEK)
 
-            TMP(0) = Mid(VYSLEDEK, 1, 40)
-            TMP(1) = Chr(13) & Chr(10)
-            TMP(2) = Mid(VYSLEDEK, 41, 40)
-            TMP(3) = Chr(13) & Chr(10)
-            TMP(4) = Mid(VYSLEDEK, 81, 40)
-
-            VYSLEDEK = TMP(0) & TMP(1) & TMP(2) & TMP(3) & TMP(4)
+            VYSLEDEK = Mid(VYSLEDEK, 1, 40) & vbCrLf & Mid(VYSLEDEK, 41, 40) & vbCrLf & Mid(VYSLEDEK, 81, 40)
 
 
             SaveSetting("Microsoft", "EP", "VYSLEDEK", VYSLEDEK)
