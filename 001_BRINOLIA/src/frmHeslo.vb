@@ -9,7 +9,7 @@ Public Class frmHeslo
                 Me.Close()
             End If
         Else
-            MsgBox("Heslo a Ověření se neshodují!", 48, "Prosím oprav")
+            MsgBox("Heslo a Ověření se neshodují!", vbExclamation, "Prosím oprav")
             ' Both fields are cleared so a mismatch forces the user to retype both.
             txtHeslo.Text = ""
             txtOvereni.Text = ""
