@@ -1,4 +1,4 @@
-' E1 to E5 and their error paths: EP.exe runs as its caller starts it, the settings written,
+' Each FUNKCE and its error paths: EP.exe runs as its caller starts it, the settings written,
 ' its password dialog answered with xdotool as a user would, VYSLEDEK and HOTOVO read back.
 
 Public Class EPTests
@@ -6,7 +6,7 @@ Public Class EPTests
     Private ReadOnly work As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "EPTests" & Guid.NewGuid().ToString("N"))).FullName
 
     <Fact>
-    Public Sub E1_CreatesThePersonSignatureFromNameAndPassword()
+    Public Sub VytvorPodpis_CreatesThePersonSignatureFromNameAndPassword()
         Dim result = RunEP("VytvorPodpis", {"JMENOOSOBY", "Jan"},
                            Sub(ep) Answer("^HESLO", "type heslo1", "key Tab", "type heslo1", "key Tab space"))
         Assert.Equal(PersonSignature("Jan", "heslo1"), result)
@@ -37,7 +37,7 @@ Public Class EPTests
     End Sub
 
     <Fact>
-    Public Sub E2_E3_SignedFileVerifiesUntilTheFileOrPersonSignatureChanges()
+    Public Sub PODEPSAT_OVERIT_SignedFileVerifiesUntilTheFileOrPersonSignatureChanges()
         Dim file = Path.Combine(work, "smlouva.txt")
         System.IO.File.WriteAllText(file, "Smlouva o dílo")
         Dim signed = RunEP("PODEPSAT", {"SOUBOR", file, "JMENOOSOBY", "Jan", "PODPISOSOBY", Signature},
@@ -52,7 +52,7 @@ Public Class EPTests
     End Sub
 
     <Fact>
-    Public Sub E4_E5_SignedTextVerifiesUntilTheTextChanges()
+    Public Sub PODEPSATtext_OVERITtext_SignedTextVerifiesUntilTheTextChanges()
         Dim signed = RunEP("PODEPSATtext", {"TEXT", "Schváleno", "JMENOOSOBY", "Jan", "PODPISOSOBY", Signature},
                            Sub(ep) Answer("^HESLO", "type heslo1", "key Tab space"))
         Assert.Matches("^\d{40}\r\n\d{40}\r\n\d{40}$", signed)

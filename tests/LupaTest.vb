@@ -1,4 +1,4 @@
-' B1: the text typed into BRINOLIA's main window shows in the LUPA window opened from it.
+' The text typed into BRINOLIA's main window shows in the LUPA window opened from it.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class LupaTest
